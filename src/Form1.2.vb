@@ -83,8 +83,13 @@ Partial Public Class Form1
     ''' <summary>
     ''' Each tick redraws the "Aa" preview straight onto PictureBox3 with the current brush style.
     ''' Nothing clears the box first, so the new text lands on whatever is already shown.
+    ''' A tick after OpenProjAvailable was set first runs OpenProjectSub, once.
     ''' </summary>
     Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer2.Tick
+        If OpenProjAvailable = True Then
+            OpenProjAvailable = False
+            OpenProjectSub()
+        End If
         Dim Linear As Point = PictureBox3.Location
         ' Location is PictureBox3's position inside its parent. CreateGraphics draws in
         ' PictureBox3's own coordinates, so the text starts that same distance in from its corner.
@@ -633,6 +638,7 @@ Partial Public Class Form1
             GridEn = False
             e.Button.ToolTipText = "Enable Grid"
         End If
+        PictureBox1.Invalidate()
     End Sub
 
 End Class

@@ -61,6 +61,83 @@ Partial Public Class Form1
     Friend WithEvents ToolBarButton4 As System.Windows.Forms.ToolBarButton
     Friend WithEvents ToolBarButton15 As System.Windows.Forms.ToolBarButton
 
+    Dim g As Graphics ' Draws on LastImage once UpdateImage has run
+    Dim PenPoint As Pen ' The pen the paintbrush draws with
+    Dim LastPoint As Point ' Where the last paintbrush stroke ended
+    Public OpenProjAvailable As Boolean ' Set by New_Project's Open Project tile: OpenProjectSub runs once
+
+    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        openDlg = New OpenFileDialog()
+        openDlg.Filter = "Image files|*.bmp;*.png;*.jpg;*.jpeg;*.gif|All files|*.*"
+        dlg1 = New ColorDialog() : dlg2 = New ColorDialog() : dlg3 = New ColorDialog() : dlg4 = New ColorDialog() : dlg5 = New ColorDialog()
+        dlg6 = New ColorDialog() : dlg7 = New ColorDialog() : dlg8 = New ColorDialog() : dlg9 = New ColorDialog() : dlg10 = New ColorDialog()
+        firstgo = True
+        CurrentColor = Color.Black
+        CurrentColor2 = Color.White
+        ReloadPen(PenWidth, CurrentColor)
+        g = PictureBox1.CreateGraphics()
+    End Sub
+
+    Sub ClearScreen()
+        Using White As Graphics = Graphics.FromImage(LastImage)
+            White.Clear(Color.White)
+        End Using
+        UpdateImage()
+    End Sub
+
+    Private Sub P1RadioButton_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles P1RadioButton.CheckedChanged, P2RadioButton.CheckedChanged, P3RadioButton.CheckedChanged
+        If P1RadioButton.Checked Then PenWidth = 2
+        If P2RadioButton.Checked Then PenWidth = 6
+        If P3RadioButton.Checked Then PenWidth = 12
+        ReloadPen(PenWidth, CurrentColor)
+    End Sub
+
+    ''' <summary>
+    ''' Each tool button shows its own panel, hides the others and is highlighted, as Button17_Click
+    ''' does for the colour timer.
+    ''' </summary>
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click, Button5.Click, Button6.Click, Button7.Click, Button8.Click, Button11.Click, Button14.Click
+        Dim Tools() As Panel = {PaintbrushTool, ShapeTool, EraserTool, TextTool, FillTool, ImageEffectsTool, InsertImageTool, ColourTimerTool}
+        Dim Buttons() As Button = {Button4, Button5, Button6, Button7, Button8, Button11, Button14, Button17}
+        For i As Integer = 0 To Tools.Length - 1
+            Tools(i).Visible = Buttons(i) Is sender
+            Buttons(i).BackColor = If(Buttons(i) Is sender, Color.Gainsboro, Color.WhiteSmoke)
+        Next
+    End Sub
+
+    Private Sub PictureBox1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox1.MouseDown
+        LastPoint = e.Location
+    End Sub
+
+    Private Sub PictureBox1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox1.MouseMove
+        If e.Button = MouseButtons.Left And PaintbrushTool.Visible Then
+            g.DrawLine(PenPoint, LastPoint, e.Location)
+            LastPoint = e.Location
+            PictureBox1.Invalidate()
+        End If
+    End Sub
+
+    Private Sub PictureBox1_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox1.MouseClick
+        If FillTool.Visible Then
+            FillRegion(e.X, e.Y, CurrentColor)
+            PictureBox1.Invalidate()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' With the grid enabled, lines every 20 pixels are drawn over the canvas on screen only.
+    ''' </summary>
+    Private Sub PictureBox1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PictureBox1.Paint
+        If GridEn Then
+            For X As Integer = 20 To PictureBox1.Width Step 20
+                e.Graphics.DrawLine(Pens.Gray, X, 0, X, PictureBox1.Height)
+            Next
+            For Y As Integer = 20 To PictureBox1.Height Step 20
+                e.Graphics.DrawLine(Pens.Gray, 0, Y, PictureBox1.Width, Y)
+            Next
+        End If
+    End Sub
+
     Public Sub UpdateImage()
         g.SmoothingMode = Drawing2D.SmoothingMode.HighQuality
         g.CompositingQuality = Drawing2D.CompositingQuality.HighQuality
@@ -86,7 +163,7 @@ Partial Public Class Form1
     ''' fails the bounds test and nothing is painted; otherwise it returns True.
     ''' </summary>
     Public Function FillRegion(ByVal X As Integer, ByVal Y As Integer, ByVal FillCol As Color) As Boolean
-        If X < 0 Or X > LastImage.Width Or Y < 0 Or Y > LastImage.Height Then Return False
+        If X < 0 Or X >= LastImage.Width Or Y < 0 Or Y >= LastImage.Height Then Return False
 
         ' The fill runs on the UI thread and blocks until the stack empties, so pending messages
         ' are pumped once before it starts.
@@ -102,6 +179,8 @@ Partial Public Class Form1
         ' The target colour must be read before the first SetPixel. Every neighbour test compares
         ' against this original colour, not the fill colour.
         ColourArea = LastImage.GetPixel(X, Y)
+        ' An area that already has the fill colour is left as it is.
+        If ColourArea.ToArgb = FillCol.ToArgb Then Return True
 
         ' Do...Loop While runs the body at least once, which suits the single seed point already
         ' pushed.
@@ -126,5 +205,22 @@ Partial Public Class Form1
             End If
         Loop While drawingStack.Count > 0
         Return True
+    End Function
+
+    ' Each neighbour test is True when that neighbour lies inside LastImage and has the colour ColourArea.
+    Function UpPixelHaseSameColor(ByVal X As Integer, ByVal Y As Integer, ByVal ColourArea As Color) As Boolean
+        Return Y > 0 AndAlso LastImage.GetPixel(X, Y - 1) = ColourArea
+    End Function
+
+    Function DownPixelHaseSameColor(ByVal X As Integer, ByVal Y As Integer, ByVal ColourArea As Color) As Boolean
+        Return Y < LastImage.Height - 1 AndAlso LastImage.GetPixel(X, Y + 1) = ColourArea
+    End Function
+
+    Function RightPixelHaseSameColor(ByVal X As Integer, ByVal Y As Integer, ByVal ColourArea As Color) As Boolean
+        Return X < LastImage.Width - 1 AndAlso LastImage.GetPixel(X + 1, Y) = ColourArea
+    End Function
+
+    Function LeftPixelHaseSameColor(ByVal X As Integer, ByVal Y As Integer, ByVal ColourArea As Color) As Boolean
+        Return X > 0 AndAlso LastImage.GetPixel(X - 1, Y) = ColourArea
     End Function
 End Class

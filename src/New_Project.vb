@@ -72,9 +72,6 @@ Public Class New_Project
         End If
     End Sub
 
-    ''' <summary>
-    ''' Unlike Button4, this path does not call Form1.NewProjectSub or set FirstTick.
-    ''' </summary>
     Private Sub TextBox1_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles TextBox1.KeyDown
         If e.KeyData = Keys.Enter Then
             If TextBox1.Text = "" Then
@@ -88,7 +85,8 @@ Public Class New_Project
                 NewProj()
                 NewProjNameTXT = TextBox1.Text
                 Form1.Show()
-
+                Form1.NewProjectSub()
+                FirstTick = True
                 Me.Hide()
 
             ElseIf Not TextBox1.Text.Contains(".bmp") Then
@@ -96,9 +94,12 @@ Public Class New_Project
                 NewProj()
                 NewProjNameTXT = TextBox1.Text
                 Form1.Show()
+                Form1.NewProjectSub()
+                FirstTick = True
                 Me.Hide()
 
             End If
+            Form1.openDlg.FileName = ""
         End If
     End Sub
 
