@@ -10,6 +10,7 @@ Public Class Share
             Using Mail As New Net.Mail.MailMessage()
                 Mail.To.Add(TextBox1.Text)
                 Mail.Subject = "Lumia Splash - " & IO.Path.GetFileName(FilePath)
+                Mail.Body = "The project " & IO.Path.GetFileName(FilePath) & " is attached."
                 Mail.Attachments.Add(New Net.Mail.Attachment(FilePath))
                 Using Client As New Net.Mail.SmtpClient()
                     Client.Send(Mail)

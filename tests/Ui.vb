@@ -1,5 +1,8 @@
 Imports System.Reflection
 
+' The tests share one UI thread and one screen, so they run one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Runs test code on one long-lived UI thread, where the program's default forms (My.Forms) live,
 ''' and answers the modal dialogs that the program shows.
