@@ -572,7 +572,7 @@ Partial Public Class Form1
                         ' Catch and the warning is shown instead.
                         LastImage.Save(SavedFileAddress)
                         Me.Text = "Lumia Splash - " + SaveFileDialog1.FileName
-                        New_Project.NewProjNameTXT = openDlg.FileName
+                        New_Project.NewProjNameTXT = SaveFileDialog1.FileName
                         Me.WarningBox1.Image = My.Resources.information__16x16_
                         Me.WarningBox1.OptionsButtonVisible = False
                         Me.WarningBox1.Text = "<b>Information</b> project was successfully saved"

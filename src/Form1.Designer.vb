@@ -356,6 +356,7 @@ Partial Class Form1
         Me.PictureBox1.Location = New System.Drawing.Point(161, 124)
         Me.PictureBox1.Name = "PictureBox1"
         Me.PictureBox1.Size = New System.Drawing.Size(786, 552)
+        Me.PictureBox1.WaitOnLoad = True
         '
         'SaveFileDialog1
         '

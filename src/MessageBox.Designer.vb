@@ -70,7 +70,7 @@ Partial Class MessageBox
         Me.MinimizeBox = False
         Me.Name = "MessageBox"
         Me.ShowInTaskbar = False
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Lumia Splash"
         Me.ResumeLayout(False)
         Me.PerformLayout()

@@ -64,7 +64,7 @@ Partial Class Print
         Me.MinimizeBox = False
         Me.Name = "Print"
         Me.ShowInTaskbar = False
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Print Project"
         Me.ResumeLayout(False)
         Me.PerformLayout()

@@ -63,7 +63,7 @@ Partial Class Rotate
         Me.MinimizeBox = False
         Me.Name = "Rotate"
         Me.ShowInTaskbar = False
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Rotate Image"
         Me.ResumeLayout(False)
         Me.PerformLayout()

@@ -60,7 +60,7 @@ Partial Class Share
         Me.MinimizeBox = False
         Me.Name = "Share"
         Me.ShowInTaskbar = False
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Email Project"
         Me.ResumeLayout(False)
         Me.PerformLayout()

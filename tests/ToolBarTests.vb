@@ -17,7 +17,9 @@ Public Class ToolBarTests
                 Press(Forms.Form1.ToolBar1, "Open Project")
                 Assert.Equal("Lumia Splash - " & Path, Forms.Form1.Text)
                 Assert.Equal(New Size(20, 10), Forms.Form1.PictureBox1.Size)
-                Assert.Equal(Color.Red.ToArgb, CType(Forms.Form1.PictureBox1.Image, Bitmap).GetPixel(3, 3).ToArgb)
+                Assert.Equal(Color.Red.ToArgb, Forms.Form1.LastImage.GetPixel(3, 3).ToArgb)
+                Wait(Function() Forms.Form1.PictureBox1.Image IsNot Forms.Form1.LastImage, 1)
+                Assert.Same(Forms.Form1.LastImage, Forms.Form1.PictureBox1.Image)
             End Sub)
     End Sub
 
@@ -31,6 +33,7 @@ Public Class ToolBarTests
                 Press(Forms.Form1.ToolBar1, "Save Project")
                 Assert.True(IO.File.Exists(Path))
                 Assert.Contains("successfully saved", Forms.Form1.WarningBox1.Text)
+                Assert.Equal(Path, Forms.New_Project.NewProjNameTXT)
                 IO.Directory.Delete(Folder, True)
                 Press(Forms.Form1.ToolBar1, "Save Project")
                 Assert.Contains("Error Code: 001", Forms.Form1.WarningBox1.Text)

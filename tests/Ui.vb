@@ -87,9 +87,9 @@ Public Module Ui
         Dialog.AcceptButton.PerformClick()
     End Sub
 
-    ''' <summary>Lets the program's timers tick until Condition holds, for ten seconds at most.</summary>
-    Public Sub Wait(ByVal Condition As Func(Of Boolean))
-        Dim Deadline As Date = Now.AddSeconds(10)
+    ''' <summary>Lets the program's timers tick until Condition holds, for Seconds at most.</summary>
+    Public Sub Wait(ByVal Condition As Func(Of Boolean), Optional ByVal Seconds As Integer = 10)
+        Dim Deadline As Date = Now.AddSeconds(Seconds)
         Do Until Condition() Or Now > Deadline
             Application.DoEvents()
             Threading.Thread.Sleep(20)
