@@ -5,12 +5,13 @@
 Public Class Share
     Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
         Try
-            Dim FilePath As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetFileName(New_Project.NewProjNameTXT))
+            Dim FileName As String = IO.Path.GetFileName(New_Project.NewProjNameTXT)
+            Dim FilePath As String = IO.Path.Combine(IO.Path.GetTempPath(), FileName)
             Form1.LastImage.Save(FilePath)
             Using Mail As New Net.Mail.MailMessage()
                 Mail.To.Add(TextBox1.Text)
-                Mail.Subject = "Lumia Splash - " & IO.Path.GetFileName(FilePath)
-                Mail.Body = "The project " & IO.Path.GetFileName(FilePath) & " is attached."
+                Mail.Subject = "Lumia Splash - " & FileName
+                Mail.Body = "The project " & FileName & " is attached."
                 Mail.Attachments.Add(New Net.Mail.Attachment(FilePath))
                 Using Client As New Net.Mail.SmtpClient()
                     Client.Send(Mail)
