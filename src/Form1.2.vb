@@ -94,6 +94,9 @@ Partial Public Class Form1
         ' Location is PictureBox3's position inside its parent. CreateGraphics draws in
         ' PictureBox3's own coordinates, so the text starts that same distance in from its corner.
         Dim Location As Point = PictureBox3.Location
+        ' The tick's Graphics and brush are released at its end.
+        Dim Preview As Graphics = PictureBox3.CreateGraphics()
+        Dim PreviewBrush As Brush = Nothing
 
         ' False previews Arial 40. True uses the font chosen in fntdlg2, which must be created by
         ' then.
@@ -105,7 +108,8 @@ Partial Public Class Form1
 
 
             If SolidColorCheck.Checked = True Then
-                PictureBox3.CreateGraphics.DrawString(Aa, arial40, New SolidBrush(CurrentColor), Location)
+                PreviewBrush = New SolidBrush(CurrentColor)
+                Preview.DrawString(Aa, arial40, PreviewBrush, Location)
             ElseIf GradColorCheck.Checked = True Then
                 Dim grad As Brush
                 ' The gradient spans a 50x50 square from PictureBox3.Location. A
@@ -114,12 +118,15 @@ Partial Public Class Form1
                 Dim GradientBrushSize As New Size(50, 50)
                 Dim rect As Rectangle = New Rectangle(Linear, GradientBrushSize)
                 grad = New LinearGradientBrush(rect, CurrentColor, CurrentColor2, LinearGradientMode.BackwardDiagonal)
-                PictureBox3.CreateGraphics.DrawString(Aa, arial40, grad, Location)
+                PreviewBrush = grad
+                Preview.DrawString(Aa, arial40, grad, Location)
             ElseIf HatchColorCheck.Checked = True Then
                 ' CurrentColor is the hatch lines and CurrentColor2 the background between them.
-                PictureBox3.CreateGraphics.DrawString(Aa, arial40, New HatchBrush(HatchStyle.BackwardDiagonal, CurrentColor, CurrentColor2), Location)
+                PreviewBrush = New HatchBrush(HatchStyle.BackwardDiagonal, CurrentColor, CurrentColor2)
+                Preview.DrawString(Aa, arial40, PreviewBrush, Location)
 
             End If
+            arial40.Dispose()
 
         ElseIf FontPreviewEnabled = True Then
             'FONT PREVIEW
@@ -127,18 +134,23 @@ Partial Public Class Form1
             Dim Aa2 As String = "Aa"
 
             If SolidColorCheck.Checked = True Then
-                PictureBox3.CreateGraphics.DrawString(Aa2, fntdlg2.Font, New SolidBrush(CurrentColor), Location)
+                PreviewBrush = New SolidBrush(CurrentColor)
+                Preview.DrawString(Aa2, fntdlg2.Font, PreviewBrush, Location)
             ElseIf GradColorCheck.Checked = True Then
                 Dim grad As Brush
                 Dim GradientBrushSize As New Size(50, 50)
                 Dim rect As Rectangle = New Rectangle(Linear, GradientBrushSize)
                 grad = New LinearGradientBrush(rect, CurrentColor, CurrentColor2, LinearGradientMode.BackwardDiagonal)
-                PictureBox3.CreateGraphics.DrawString(Aa2, fntdlg2.Font, grad, Location)
+                PreviewBrush = grad
+                Preview.DrawString(Aa2, fntdlg2.Font, grad, Location)
             ElseIf HatchColorCheck.Checked = True Then
-                PictureBox3.CreateGraphics.DrawString(Aa2, fntdlg2.Font, New HatchBrush(HatchStyle.BackwardDiagonal, CurrentColor, CurrentColor2), Location)
+                PreviewBrush = New HatchBrush(HatchStyle.BackwardDiagonal, CurrentColor, CurrentColor2)
+                Preview.DrawString(Aa2, fntdlg2.Font, PreviewBrush, Location)
             End If
 
         End If
+        Preview.Dispose()
+        If PreviewBrush IsNot Nothing Then PreviewBrush.Dispose()
         ' Panel3 keeps a fixed width of 161 and WarningBox1 a fixed height of 34. The other side
         ' of each follows PictureBox1 on every tick.
         Dim size4 As Size = New Size(161, PictureBox1.Size.Height)
@@ -275,9 +287,6 @@ Partial Public Class Form1
             ' cancelled, the swatch keeps its old colour.
             PictureBox4.BackColor = Col1
             PictureBox3.ImageLocation = ""
-            ' This clears the slot's cycle flag, and the timer only advances while some Bol flag
-            ' is True or firstgo is True.
-            Bol1 = False
         End If
     End Sub
 
@@ -286,7 +295,6 @@ Partial Public Class Form1
             Col2 = dlg2.Color
             PictureBox5.BackColor = Col2
             PictureBox3.ImageLocation = ""
-            Bol2 = False
         End If
     End Sub
 
@@ -295,7 +303,6 @@ Partial Public Class Form1
             Col3 = dlg3.Color
             PictureBox6.BackColor = Col3
             PictureBox3.ImageLocation = ""
-            Bol3 = False
         End If
     End Sub
 
@@ -304,7 +311,6 @@ Partial Public Class Form1
             Col4 = dlg4.Color
             PictureBox7.BackColor = Col4
             PictureBox3.ImageLocation = ""
-            Bol4 = False
         End If
     End Sub
 
@@ -313,7 +319,6 @@ Partial Public Class Form1
             Col5 = dlg5.Color
             PictureBox8.BackColor = Col5
             PictureBox3.ImageLocation = ""
-            Bol5 = False
         End If
     End Sub
 
@@ -322,7 +327,6 @@ Partial Public Class Form1
             Col6 = dlg6.Color
             PictureBox9.BackColor = Col6
             PictureBox3.ImageLocation = ""
-            Bol6 = False
         End If
     End Sub
 
@@ -331,7 +335,6 @@ Partial Public Class Form1
             Col7 = dlg7.Color
             PictureBox3.ImageLocation = ""
             PictureBox10.BackColor = Col7
-            Bol7 = False
         End If
     End Sub
 
@@ -340,7 +343,6 @@ Partial Public Class Form1
             Col8 = dlg8.Color
             PictureBox11.BackColor = Col8
             PictureBox3.ImageLocation = ""
-            Bol8 = False
         End If
     End Sub
 
@@ -349,7 +351,6 @@ Partial Public Class Form1
             Col9 = dlg9.Color
             PictureBox12.BackColor = Col9
             PictureBox3.ImageLocation = ""
-            Bol9 = False
         End If
     End Sub
 
@@ -358,7 +359,6 @@ Partial Public Class Form1
             Col10 = dlg10.Color
             PictureBox13.BackColor = Col10
             PictureBox3.ImageLocation = ""
-            Bol10 = False
         End If
     End Sub
     Dim GridEn As Boolean
@@ -530,6 +530,7 @@ Partial Public Class Form1
     ''' </summary>
     Sub NewProjectSub()
         ClearScreen()
+        SavedFileAddress = ""
         ColourTimer.Enabled = False
         Panel8.Enabled = True
         Panel9.Enabled = True
@@ -541,15 +542,18 @@ Partial Public Class Form1
         If openDlg.ShowDialog() = DialogResult.OK Then
             PictureBox1.ImageLocation = openDlg.FileName
             ' LastImage is the bitmap that gets saved and reset, separate from the file
-            ' PictureBox1 loads through ImageLocation.
-            LastImage = New Bitmap(openDlg.FileName)
+            ' PictureBox1 loads through ImageLocation. It is a copy, so the file is not held open
+            ' and GDI+ can draw on it whatever the file's pixel format.
+            Using Opened As New Bitmap(openDlg.FileName)
+                LastImage = New Bitmap(Opened)
+            End Using
             UpdateImage()
             Me.Text = "Lumia Splash - " + openDlg.FileName.ToString
             New_Project.NewProjNameTXT = openDlg.FileName
-            ' Presetting the name makes the save dialog default to the opened file.
-            ' SavedFileAddress is left as it was, so a later save still asks for a path while it
-            ' is empty.
+            ' Presetting the name makes the save dialog default to the opened file. SavedFileAddress
+            ' is emptied, so the next save asks for a path instead of overwriting an earlier file.
             SaveFileDialog1.FileName = openDlg.FileName
+            SavedFileAddress = ""
         End If
     End Sub
 
@@ -565,12 +569,11 @@ Partial Public Class Form1
             If SavedFileAddress = "" Then
                 If SaveFileDialog1.ShowDialog = System.Windows.Forms.DialogResult.OK Then
                     Try
-                        ' The path is kept before Save runs. If the write throws, later saves
-                        ' still go straight to this path without asking again.
-                        SavedFileAddress = SaveFileDialog1.FileName
                         ' If LastImage is Nothing or the write fails, the exception lands in the
                         ' Catch and the warning is shown instead.
-                        LastImage.Save(SavedFileAddress)
+                        LastImage.Save(SaveFileDialog1.FileName)
+                        ' The path is kept only once the write succeeded, so a failed save asks again.
+                        SavedFileAddress = SaveFileDialog1.FileName
                         Me.Text = "Lumia Splash - " + SaveFileDialog1.FileName
                         New_Project.NewProjNameTXT = SaveFileDialog1.FileName
                         Me.WarningBox1.Image = My.Resources.information__16x16_
@@ -591,7 +594,7 @@ Partial Public Class Form1
             Else
                 Try
                     LastImage.Save(SavedFileAddress)
-                    Me.Text = "Lumia Splash - " + SaveFileDialog1.FileName
+                    Me.Text = "Lumia Splash - " + SavedFileAddress
                     Me.WarningBox1.Image = My.Resources.information__16x16_
                     Me.WarningBox1.OptionsButtonVisible = False
                     Me.WarningBox1.Text = "<b>Information</b> project was successfully saved"
@@ -623,7 +626,9 @@ Partial Public Class Form1
             If openDlg.FileName = "" Then
 
             Else
-                LastImage = New Bitmap(openDlg.FileName)
+                Using Opened As New Bitmap(openDlg.FileName)
+                    LastImage = New Bitmap(Opened)
+                End Using
                 UpdateImage()
             End If
 

@@ -139,12 +139,12 @@ Partial Public Class Form1
     End Sub
 
     Public Sub UpdateImage()
+        ' g is rebound to LastImage so that later drawing through g lands on the bitmap now shown.
+        g.Dispose()
+        g = Graphics.FromImage(LastImage)
         g.SmoothingMode = Drawing2D.SmoothingMode.HighQuality
         g.CompositingQuality = Drawing2D.CompositingQuality.HighQuality
         g.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
-
-        ' g is rebound to LastImage so that later drawing through g lands on the bitmap now shown.
-        g = Graphics.FromImage(LastImage)
 
         PictureBox1.Image = LastImage
         ' Sizing the box to the bitmap keeps one image pixel per screen pixel, so mouse
@@ -154,6 +154,7 @@ Partial Public Class Form1
 
     Public Sub ReloadPen(ByVal PenWd As Single, ByVal CurColor As Color)
         ' Builds a new Pen on each call; PenWd is the stroke width in pixels.
+        If PenPoint IsNot Nothing Then PenPoint.Dispose()
         PenPoint = New Pen(CurColor, PenWd)
     End Sub
 

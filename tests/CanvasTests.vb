@@ -37,6 +37,14 @@ Public Class CanvasTests
                 F.Button17.PerformClick()
                 F.Button18.PerformClick()
                 Assert.True(F.Panel8.Enabled And F.Panel9.Enabled And Not F.ColourTimer.Enabled)
+                ' A new colour for the next swatch while stopped: the cycle goes on with it.
+                Answer(Sub(Dialog) Dialog.Controls.OfType(Of Button)().First(Function(Button) Button.Text = "OK").PerformClick())
+                Raise(F.PictureBox6, "OnClick", EventArgs.Empty)
+                F.Button18.PerformClick()
+                Raise(F.ColourTimer, "OnTick", EventArgs.Empty)
+                F.Button4.PerformClick()
+                Drag(5, 30, 35, 30)
+                Assert.Equal(F.PictureBox6.BackColor.ToArgb, F.LastImage.GetPixel(20, 30).ToArgb)
             End Sub)
     End Sub
 
@@ -61,6 +69,9 @@ Public Class CanvasTests
                 NewCanvas("pic", "40", "40")
                 Drag(5, 10, 35, 10)
                 Assert.Equal(Color.Black.ToArgb, Forms.Form1.LastImage.GetPixel(20, 10).ToArgb)
+                ' Strokes are smoothed, so a slanted one has edge pixels between black and white.
+                Drag(5, 15, 35, 25)
+                Assert.True(Enumerable.Range(15, 11).Select(Function(Y) Forms.Form1.LastImage.GetPixel(20, Y).GetBrightness()).Any(Function(Light) Light > 0 And Light < 1))
                 Forms.Form1.Button8.PerformClick()
                 Drag(5, 30, 35, 30)
                 Assert.Equal(Color.White.ToArgb, Forms.Form1.LastImage.GetPixel(20, 30).ToArgb)

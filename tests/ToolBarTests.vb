@@ -20,21 +20,24 @@ Public Class ToolBarTests
                 Assert.Equal(Color.Red.ToArgb, Forms.Form1.LastImage.GetPixel(3, 3).ToArgb)
                 Wait(Function() Forms.Form1.PictureBox1.Image IsNot Forms.Form1.LastImage, 1)
                 Assert.Same(Forms.Form1.LastImage, Forms.Form1.PictureBox1.Image)
+                ' A GIF has indexed colours, which GDI+ cannot draw on directly.
+                Dim Gif As String = Picture(True)
+                Answer(Sub(Dialog) ChooseFile(Dialog, Gif))
+                Press(Forms.Form1.ToolBar1, "Open Project")
+                Assert.Equal("Lumia Splash - " & Gif, Forms.Form1.Text)
+                Drag(5, 5, 15, 5)
+                Assert.Equal(Color.Black.ToArgb, Forms.Form1.LastImage.GetPixel(10, 5).ToArgb)
             End Sub)
     End Sub
 
     <Fact>
-    Public Sub SaveProjectAsksOnceThenSavesThereAndWarnsWithError001OnFailure()
+    Public Sub SaveProjectAsksUntilASaveWorksOrAnImageIsOpenedAndWarnsWithError001OnFailure()
         Dim Folder As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString())).FullName
         Dim Path As String = IO.Path.Combine(Folder, "saved.bmp")
+        Dim Opened As String = Picture()
         Run(Sub()
                 NewCanvas("pic", "10", "10")
-                Answer(Sub(Dialog) ChooseFile(Dialog, Path))
-                Press(Forms.Form1.ToolBar1, "Save Project")
-                Assert.True(IO.File.Exists(Path))
-                Assert.Contains("successfully saved", Forms.Form1.WarningBox1.Text)
-                Assert.Equal(Path, Forms.New_Project.NewProjNameTXT)
-                IO.Directory.Delete(Folder, True)
+                Answer(Sub(Dialog) ChooseFile(Dialog, IO.Path.Combine(Folder, "missing", "saved.bmp")))
                 Press(Forms.Form1.ToolBar1, "Save Project")
                 Assert.Contains("Error Code: 001", Forms.Form1.WarningBox1.Text)
                 Dim Tab As TabPage = Nothing
@@ -44,6 +47,21 @@ Public Class ToolBarTests
                        End Sub)
                 Forms.Form1.WarningBox1.Controls.OfType(Of Button)().Single().PerformClick()
                 Assert.Same(Forms.Help.TabItem1, Tab)
+                Answer(Sub(Dialog) ChooseFile(Dialog, Path))
+                Press(Forms.Form1.ToolBar1, "Save Project")
+                Assert.True(IO.File.Exists(Path))
+                Assert.Contains("successfully saved", Forms.Form1.WarningBox1.Text)
+                Assert.Equal(Path, Forms.New_Project.NewProjNameTXT)
+                Dim Saved As Byte() = IO.File.ReadAllBytes(Path)
+                Answer(Sub(Dialog) ChooseFile(Dialog, Opened))
+                Press(Forms.Form1.ToolBar1, "Open Project")
+                Answer(Sub(Dialog) ChooseFile(Dialog, Path & ".png"))
+                Press(Forms.Form1.ToolBar1, "Save Project")
+                Assert.Equal("Lumia Splash - " & Path & ".png", Forms.Form1.Text)
+                Assert.Equal(Saved, IO.File.ReadAllBytes(Path))
+                IO.Directory.Delete(Folder, True)
+                Press(Forms.Form1.ToolBar1, "Save Project")
+                Assert.Contains("Error Code: 001", Forms.Form1.WarningBox1.Text)
             End Sub)
     End Sub
 

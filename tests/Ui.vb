@@ -40,12 +40,15 @@ Public Module Ui
 
     ''' <summary>
     ''' Each test starts as the program does, with a new New Project dialog shown. The old dialog
-    ''' goes before Form1, since its timer ends the program once Form1 hides; then any form that
-    ''' a failed test left open.
+    ''' goes before Form1, since its timer ends the program once Form1 hides; then the dialogs,
+    ''' which keep what was typed into them while hidden, and any form that a failed test left open.
     ''' </summary>
     Private Sub Fresh()
         Forms.New_Project = Nothing
         Forms.Form1 = Nothing
+        Forms.Share = Nothing
+        Forms.Print = Nothing
+        Forms.Rotate = Nothing
         For Each Left As Form In Application.OpenForms.Cast(Of Form)().ToArray()
             Left.Dispose()
         Next
@@ -81,8 +84,14 @@ Public Module Ui
         Forms.New_Project.Button4.PerformClick()
     End Sub
 
-    ''' <summary>Types a path into a file dialog and presses its Open or Save button.</summary>
+    ''' <summary>
+    ''' Types a path into a file dialog and presses its Open or Save button. Mono's dialog draws
+    ''' thumbnails of the pictures in its folder on another thread and hangs if it closes before
+    ''' they are done, so it is given half a second first.
+    ''' </summary>
     Public Sub ChooseFile(ByVal Dialog As Form, ByVal Path As String)
+        Dim Drawn As Date = Now.AddMilliseconds(500)
+        Wait(Function() Now > Drawn)
         Dialog.Controls.OfType(Of ComboBox)().Last(Function(Box) Box.GetType() Is GetType(ComboBox)).Text = Path
         Dialog.AcceptButton.PerformClick()
     End Sub
@@ -114,12 +123,16 @@ Public Module Ui
         Raise(Canvas, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, X2, Y2, 0))
     End Sub
 
-    ''' <summary>A picture file with a red pixel at (3, 3).</summary>
-    Public Function Picture() As String
-        Dim Path As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString() & ".png")
+    ''' <summary>
+    ''' A PNG, or a GIF, picture file with a red pixel at (3, 3), in a folder of its own, so that
+    ''' the file dialog, which opens in the folder last used, has few thumbnails to draw.
+    ''' </summary>
+    Public Function Picture(Optional ByVal Gif As Boolean = False) As String
+        Dim Folder As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString())).FullName
+        Dim Path As String = IO.Path.Combine(Folder, If(Gif, "picture.gif", "picture.png"))
         Using Image As New Bitmap(20, 10)
             Image.SetPixel(3, 3, Color.Red)
-            Image.Save(Path)
+            Image.Save(Path, If(Gif, Imaging.ImageFormat.Gif, Imaging.ImageFormat.Png))
         End Using
         Return Path
     End Function
