@@ -163,19 +163,19 @@ Partial Public Class Form1
     ''' RadioButton6 and RadioButton3 select P1, 5 and 2 select P2, and 4 and 1 select P3. The P
     ''' buttons are set by hand so only one stays checked.
     ''' </summary>
-    Private Sub RadioButton6_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton6.Click
+    Private Sub RadioButton6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton6.Click
         P1RadioButton.Checked = True
         P2RadioButton.Checked = False
         P3RadioButton.Checked = False
     End Sub
 
-    Private Sub RadioButton5_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton5.Click
+    Private Sub RadioButton5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton5.Click
         P2RadioButton.Checked = True
         P3RadioButton.Checked = False
         P1RadioButton.Checked = False
     End Sub
 
-    Private Sub RadioButton4_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton4.Click
+    Private Sub RadioButton4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton4.Click
         P3RadioButton.Checked = True
         P1RadioButton.Checked = False
         P2RadioButton.Checked = False

@@ -128,7 +128,7 @@ Public Class New_Project
 
     End Sub
 
-    Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles BlankProjCheck.Click
+    Private Sub BlankProjCheck_Click(sender As System.Object, e As System.EventArgs) Handles BlankProjCheck.Click
         BlankProjCheck.BackColor = Color.Gainsboro
         OpenProjCheck.BackColor = Color.White
         TextBox1.Enabled = True
