@@ -192,16 +192,16 @@ Partial Public Class Form1
 
             ' A neighbour is pushed only when its test passes against ColourArea. A pixel can be
             ' pushed more than once before it is painted.
-            If UpPixelHaseSameColor(ComparePoint.X, ComparePoint.Y, ColourArea) Then
+            If UpPixelHasSameColor(ComparePoint.X, ComparePoint.Y, ColourArea) Then
                 drawingStack.Push(New Point(ComparePoint.X, ComparePoint.Y - 1))
             End If
-            If DownPixelHaseSameColor(ComparePoint.X, ComparePoint.Y, ColourArea) Then
+            If DownPixelHasSameColor(ComparePoint.X, ComparePoint.Y, ColourArea) Then
                 drawingStack.Push(New Point(ComparePoint.X, ComparePoint.Y + 1))
             End If
-            If RightPixelHaseSameColor(ComparePoint.X, ComparePoint.Y, ColourArea) Then
+            If RightPixelHasSameColor(ComparePoint.X, ComparePoint.Y, ColourArea) Then
                 drawingStack.Push(New Point(ComparePoint.X + 1, ComparePoint.Y))
             End If
-            If LeftPixelHaseSameColor(ComparePoint.X, ComparePoint.Y, ColourArea) Then
+            If LeftPixelHasSameColor(ComparePoint.X, ComparePoint.Y, ColourArea) Then
                 drawingStack.Push(New Point(ComparePoint.X - 1, ComparePoint.Y))
             End If
         Loop While drawingStack.Count > 0
@@ -209,19 +209,19 @@ Partial Public Class Form1
     End Function
 
     ' Each neighbour test is True when that neighbour lies inside LastImage and has the colour ColourArea.
-    Function UpPixelHaseSameColor(ByVal X As Integer, ByVal Y As Integer, ByVal ColourArea As Color) As Boolean
+    Function UpPixelHasSameColor(ByVal X As Integer, ByVal Y As Integer, ByVal ColourArea As Color) As Boolean
         Return Y > 0 AndAlso LastImage.GetPixel(X, Y - 1) = ColourArea
     End Function
 
-    Function DownPixelHaseSameColor(ByVal X As Integer, ByVal Y As Integer, ByVal ColourArea As Color) As Boolean
+    Function DownPixelHasSameColor(ByVal X As Integer, ByVal Y As Integer, ByVal ColourArea As Color) As Boolean
         Return Y < LastImage.Height - 1 AndAlso LastImage.GetPixel(X, Y + 1) = ColourArea
     End Function
 
-    Function RightPixelHaseSameColor(ByVal X As Integer, ByVal Y As Integer, ByVal ColourArea As Color) As Boolean
+    Function RightPixelHasSameColor(ByVal X As Integer, ByVal Y As Integer, ByVal ColourArea As Color) As Boolean
         Return X < LastImage.Width - 1 AndAlso LastImage.GetPixel(X + 1, Y) = ColourArea
     End Function
 
-    Function LeftPixelHaseSameColor(ByVal X As Integer, ByVal Y As Integer, ByVal ColourArea As Color) As Boolean
+    Function LeftPixelHasSameColor(ByVal X As Integer, ByVal Y As Integer, ByVal ColourArea As Color) As Boolean
         Return X > 0 AndAlso LastImage.GetPixel(X - 1, Y) = ColourArea
     End Function
 End Class
