@@ -90,7 +90,6 @@ Partial Public Class Form1
             OpenProjAvailable = False
             OpenProjectSub()
         End If
-        Dim Linear As Point = PictureBox3.Location
         ' Location is PictureBox3's position inside its parent. CreateGraphics draws in
         ' PictureBox3's own coordinates, so the text starts that same distance in from its corner.
         Dim Location As Point = PictureBox3.Location
@@ -111,15 +110,13 @@ Partial Public Class Form1
                 PreviewBrush = New SolidBrush(CurrentColor)
                 Preview.DrawString(Aa, arial40, PreviewBrush, Location)
             ElseIf GradColorCheck.Checked = True Then
-                Dim grad As Brush
                 ' The gradient spans a 50x50 square from PictureBox3.Location. A
                 ' LinearGradientBrush repeats outside its rectangle, so 40-point text wider than
                 ' 50 pixels shows the blend more than once.
                 Dim GradientBrushSize As New Size(50, 50)
-                Dim rect As Rectangle = New Rectangle(Linear, GradientBrushSize)
-                grad = New LinearGradientBrush(rect, CurrentColor, CurrentColor2, LinearGradientMode.BackwardDiagonal)
-                PreviewBrush = grad
-                Preview.DrawString(Aa, arial40, grad, Location)
+                Dim rect As Rectangle = New Rectangle(Location, GradientBrushSize)
+                PreviewBrush = New LinearGradientBrush(rect, CurrentColor, CurrentColor2, LinearGradientMode.BackwardDiagonal)
+                Preview.DrawString(Aa, arial40, PreviewBrush, Location)
             ElseIf HatchColorCheck.Checked = True Then
                 ' CurrentColor is the hatch lines and CurrentColor2 the background between them.
                 PreviewBrush = New HatchBrush(HatchStyle.BackwardDiagonal, CurrentColor, CurrentColor2)
@@ -137,12 +134,10 @@ Partial Public Class Form1
                 PreviewBrush = New SolidBrush(CurrentColor)
                 Preview.DrawString(Aa2, fntdlg2.Font, PreviewBrush, Location)
             ElseIf GradColorCheck.Checked = True Then
-                Dim grad As Brush
                 Dim GradientBrushSize As New Size(50, 50)
-                Dim rect As Rectangle = New Rectangle(Linear, GradientBrushSize)
-                grad = New LinearGradientBrush(rect, CurrentColor, CurrentColor2, LinearGradientMode.BackwardDiagonal)
-                PreviewBrush = grad
-                Preview.DrawString(Aa2, fntdlg2.Font, grad, Location)
+                Dim rect As Rectangle = New Rectangle(Location, GradientBrushSize)
+                PreviewBrush = New LinearGradientBrush(rect, CurrentColor, CurrentColor2, LinearGradientMode.BackwardDiagonal)
+                Preview.DrawString(Aa2, fntdlg2.Font, PreviewBrush, Location)
             ElseIf HatchColorCheck.Checked = True Then
                 PreviewBrush = New HatchBrush(HatchStyle.BackwardDiagonal, CurrentColor, CurrentColor2)
                 Preview.DrawString(Aa2, fntdlg2.Font, PreviewBrush, Location)
@@ -153,10 +148,8 @@ Partial Public Class Form1
         If PreviewBrush IsNot Nothing Then PreviewBrush.Dispose()
         ' Panel3 keeps a fixed width of 161 and WarningBox1 a fixed height of 34. The other side
         ' of each follows PictureBox1 on every tick.
-        Dim size4 As Size = New Size(161, PictureBox1.Size.Height)
-        Dim size5 As Size = New Size(PictureBox1.Size.Width, 34)
-        Panel3.Size = size4
-        WarningBox1.Size = size5
+        Panel3.Size = New Size(161, PictureBox1.Size.Height)
+        WarningBox1.Size = New Size(PictureBox1.Size.Width, 34)
     End Sub
 
     ''' <summary>
@@ -548,7 +541,7 @@ Partial Public Class Form1
                 LastImage = New Bitmap(Opened)
             End Using
             UpdateImage()
-            Me.Text = "Lumia Splash - " + openDlg.FileName.ToString
+            Me.Text = "Lumia Splash - " + openDlg.FileName
             New_Project.NewProjNameTXT = openDlg.FileName
             ' Presetting the name makes the save dialog default to the opened file. SavedFileAddress
             ' is emptied, so the next save asks for a path instead of overwriting an earlier file.
