@@ -1,7 +1,7 @@
 Imports System.Drawing.Drawing2D 'To access hatching
 Imports System.Drawing.Imaging 'for image transformations
 Imports System.Math 'to use TrigFunctions
-Imports DevComponents.DotNetBar2 'Access Notification RichTab Controls
+Imports DevComponents.DotNetBar 'Access Notification RichTab Controls
 
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
